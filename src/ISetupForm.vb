@@ -198,10 +198,10 @@ Public Class ISetupForm
         GUIGraphicsContext.OnAction(action)
         With win
             .TopLevel = True
-            ' ShowDialog returns only after the web window is closed, so the lines after it
-            ' run once it is gone.
-            .ShowDialog()
+            ' Init points the browser at the start URL before the window is shown; ShowDialog
+            ' returns only after the web window is closed, so the lines after it run once it is gone.
             .Init()
+            .ShowDialog()
             .BringToFront()
         End With
 
