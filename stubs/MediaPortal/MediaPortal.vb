@@ -18,7 +18,7 @@ Namespace MediaPortal.GUI.Library
 
     Public Class GUIControl
         Public Event RequestBringIntoView(ByVal sender As Object, ByVal e As System.Windows.RequestBringIntoViewEventArgs)
-        Public Overridable Property IsVisible As Boolean = True
+        Public Overridable Property IsVisible As Boolean
         Public Overridable Property Focused As Boolean
         Public Overridable Property Width As Integer
 
