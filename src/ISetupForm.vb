@@ -199,10 +199,12 @@ Public Class ISetupForm
         With win
             .TopLevel = True
             ' Init points the browser at the start URL before the window is shown; ShowDialog
-            ' returns only after the web window is closed, so the lines after it run once it is gone.
+            ' returns only after the web window is closed, so the lines after it run once it is
+            ' gone, and the closed window is disposed.
             .Init()
-            .ShowDialog()
             .BringToFront()
+            .ShowDialog()
+            .Dispose()
         End With
 
         ' Runs after the web window has closed, restoring the first open form to visible and
