@@ -175,7 +175,7 @@ Public Class ISetupForm
     End Sub
 
     Private Sub myMessage(ByVal Text As String)
-        Dim dlg As GUIDialogOK = CType(GUIWindowManager.GetWindow(CType(2002, Integer)), GUIDialogOK)
+        Dim dlg As GUIDialogOK = CType(GUIWindowManager.GetWindow(2002), GUIDialogOK)
         dlg.SetHeading("Mein heim")
         dlg.SetLine(1, Text)
         dlg.DoModal(GUIWindowManager.ActiveWindow)
