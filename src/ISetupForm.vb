@@ -153,9 +153,7 @@ Public Class ISetupForm
     'Overriding the OnClicked function
     'Here you normally will add all your button clicks...
     Protected Overrides Sub OnClicked(ByVal controlId As Integer, ByVal control As GUIControl, ByVal actionType As Action.ActionType)
-        'Now create some objects we will need
-        Dim GButtons As GUIButtonControl = Nothing
-        Dim GColorButtons As GUIButtonControl = Nothing
+        'Now create the object we will need
         Dim action As Action
 
         ' Every click is handled the same way, whatever controlId or control is passed: this

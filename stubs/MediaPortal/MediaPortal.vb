@@ -26,10 +26,6 @@ Namespace MediaPortal.GUI.Library
         End Sub
     End Class
 
-    Public Class GUIButtonControl
-        Inherits GUIControl
-    End Class
-
     Public Class GUIWindow
         Inherits GUIControl
 
