@@ -1,8 +1,8 @@
 ''' <summary>
-''' One test a job of ../shared/JOBS.md, through the plug-in registered as the example host registers it.
+''' Tests of what the README says the plug-in does, through the plug-in registered as the example host registers it.
 ''' Each test starts in a new working directory, so MediaPortal.xml is missing there.
 ''' </summary>
-Public Class JobTests
+Public Class PluginTests
     Implements IDisposable
 
     Private ReadOnly plugin As New brivaTix.ISetupForm()
